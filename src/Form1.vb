@@ -322,11 +322,11 @@ Public Class Form1
             If ComboBox1.SelectedIndex = 4 Then
                 My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windrive & "\system32\cmd.exe cd %cd%")
             End If
-        End If
-        ' The Icon value is the .ico file path remembered in ImageLocation. It is written only
-        ' when an image was loaded into the box.
-        If Not PictureBox1.Image Is Nothing Then
-            My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content, "Icon", PictureBox1.ImageLocation)
+            ' The Icon value is the .ico file path remembered in ImageLocation. It is written only
+            ' when an image was loaded into the box.
+            If Not PictureBox1.Image Is Nothing Then
+                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content, "Icon", PictureBox1.ImageLocation)
+            End If
         End If
     End Sub
     ''' <summary>
@@ -359,9 +359,9 @@ Public Class Form1
             If ComboBox2.SelectedIndex = 4 Then
                 My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windrive & "\system32\cmd.exe cd %cd%")
             End If
-        End If
-        If Not PictureBox2.Image Is Nothing Then
-            My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content, "Icon", PictureBox2.ImageLocation)
+            If Not PictureBox2.Image Is Nothing Then
+                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content, "Icon", PictureBox2.ImageLocation)
+            End If
         End If
     End Sub
     Public Sub EnableBtn3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableBtn3.Click
@@ -391,9 +391,9 @@ Public Class Form1
             If ComboBox3.SelectedIndex = 4 Then
                 My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windrive & "\system32\cmd.exe cd %cd%")
             End If
-        End If
-        If Not PictureBox3.Image Is Nothing Then
-            My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content, "Icon", PictureBox3.ImageLocation)
+            If Not PictureBox3.Image Is Nothing Then
+                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content, "Icon", PictureBox3.ImageLocation)
+            End If
         End If
     End Sub
     Public Sub EnableBtn4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableBtn4.Click
@@ -423,9 +423,9 @@ Public Class Form1
             If ComboBox4.SelectedIndex = 4 Then
                 My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windrive & "\system32\cmd.exe cd %cd%")
             End If
-        End If
-        If Not PictureBox4.Image Is Nothing Then
-            My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content, "Icon", PictureBox4.ImageLocation)
+            If Not PictureBox4.Image Is Nothing Then
+                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content, "Icon", PictureBox4.ImageLocation)
+            End If
         End If
     End Sub
 
