@@ -1,13 +1,29 @@
 Module StartTests
-    Public Sub Start_opens_with_every_row_disabled()
-        Dim window As SmartClick.Form1 = Open()
-        Check(window.Visible, "Form1 did not open")
-        For row As Integer = 1 To 4
-            Check(window.Controls("ComboBox" & row).Text = "Type of shortcut", "ComboBox" & row & " is not on its placeholder")
-            For Each name As String In {"PictureBox", "path", "BrowseBtn", "EnableBtn"}
-                Check(Not window.Controls(name & row).Enabled, name & row & " is enabled")
-            Next
-        Next
+    ''' <summary>Starts the program through its own entry point, which must open Form1.</summary>
+    Public Sub Start_opens_Form1_with_every_row_disabled()
+        Dim problems As New List(Of String)
+        Dim ticks As Integer
+        Dim watcher As New Timer With {.Interval = 100}
+        AddHandler watcher.Tick, Sub()
+                                     ticks += 1
+                                     Dim window As SmartClick.Form1 = Application.OpenForms.OfType(Of SmartClick.Form1).FirstOrDefault
+                                     If ticks > 100 Then Application.ExitThread()
+                                     If window Is Nothing OrElse Not window.Visible OrElse Application.OpenForms.Count > 1 Then Return
+                                     watcher.Stop()
+                                     For row As Integer = 1 To 4
+                                         If window.Controls("ComboBox" & row).Text <> "Type of shortcut" Then problems.Add("ComboBox" & row & " is not on its placeholder")
+                                         For Each name As String In {"PictureBox", "path", "BrowseBtn", "EnableBtn"}
+                                             If window.Controls(name & row).Enabled Then problems.Add(name & row & " is enabled")
+                                         Next
+                                     Next
+                                     window.Close()
+                                 End Sub
+        watcher.Start()
+        Answer(AddressOf Ok)
+        GetType(SmartClick.Form1).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
+        watcher.Stop()
+        Check(ticks <= 100, "Form1 never opened")
+        Check(problems.Count = 0, String.Join(", ", problems))
     End Sub
 
     Public Sub About_shows_the_version_and_OK_closes_it()
