@@ -31,6 +31,8 @@ Module Harness
     Public Const MenuKey As String = "Directory\Background\shell"
     Public ReadOnly Snapshot As String = Application.StartupPath & "\resetMenu.reg"
     Public ReadOnly Said As New List(Of String)
+    ''' <summary>The names of a row's controls, before its number: icon box, path box, Browse, Enable.</summary>
+    Public ReadOnly RowParts() As String = {"PictureBox", "path", "BrowseBtn", "EnableBtn"}
     Private ReadOnly pending As New Queue(Of Action(Of Form))
     Private ReadOnly answered As New List(Of Form)
     Private WithEvents ticker As New Timer With {.Interval = 100}
@@ -133,7 +135,7 @@ Module Harness
     End Sub
 
     Function Value(ByVal name As String, Optional ByVal valueName As String = "") As Object
-        Return Registry.GetValue("HKEY_CLASSES_ROOT\" & MenuKey & If(name = "", "", "\" & name), valueName, Nothing)
+        Return Registry.GetValue("HKEY_CLASSES_ROOT\" & MenuKey & "\" & name, valueName, Nothing)
     End Function
 
     ''' <summary>Writes an .ico file from Form1's own icon.</summary>

@@ -7,11 +7,8 @@ Module RegeditTests
     ''' <summary>Deletes the snapshot and starts Form1, which takes it anew.</summary>
     Private Function TakeSnapshot() As SmartClick.Form1
         IO.File.Delete(Snapshot)
-        Dim window As New SmartClick.Form1
-        Answer(AddressOf Ok)
-        window.Show()
-        CheckAnswered()
-        Check(Said(0) = "A backup of your current registry have been created at the application path.", "start message: " & Said(0))
+        Dim window As SmartClick.Form1 = Open()
+        Check(Said.Count = 1 AndAlso Said(0) = "A backup of your current registry have been created at the application path.", "start message: " & String.Join(" | ", Said))
         Check(WaitFor(Function() ReadFile(Snapshot).Contains("@=""b.exe""")), "no snapshot written: " & ReadFile(Snapshot))
         Return window
     End Function
@@ -24,8 +21,7 @@ Module RegeditTests
         Dim first As String = ReadFile(Snapshot)
         Check(first.StartsWith("Windows Registry Editor Version 5.00") AndAlso first.Contains("[HKEY_CLASSES_ROOT\Directory\Background\shell\alpha\command]" & vbCrLf & "@=""a.exe"""), "snapshot: " & first)
         AddEntry("gamma", "c.exe")
-        Answer(AddressOf Ok)
-        Call New SmartClick.Form1().Show()
+        Open()
         Check(Said.Count = 0, "a later start said: " & String.Join(" | ", Said))
         Threading.Thread.Sleep(1000)
         Check(ReadFile(Snapshot) = first, "a later start changed the snapshot")

@@ -4,14 +4,13 @@ Imports Microsoft.Win32
 Module RowTests
     Public Sub Type_list_enables_what_each_type_needs()
         Dim window As SmartClick.Form1 = Open()
-        ' Per type: icon box, path box, Browse, Enable.
+        ' Per type, whether each of RowParts is enabled.
         Dim expected(,) As Boolean = {{False, False, False, False}, {True, True, True, True}, {True, True, True, True}, {True, False, False, True}, {True, False, False, True}}
         For row As Integer = 1 To 4
             For type As Integer = 4 To 0 Step -1
                 CType(window.Controls("ComboBox" & row), ComboBox).SelectedIndex = type
-                Dim names() As String = {"PictureBox", "path", "BrowseBtn", "EnableBtn"}
                 For part As Integer = 0 To 3
-                    Check(window.Controls(names(part) & row).Enabled = expected(type, part), names(part) & row & " wrong for type " & type)
+                    Check(window.Controls(RowParts(part) & row).Enabled = expected(type, part), RowParts(part) & row & " wrong for type " & type)
                 Next
             Next
         Next

@@ -12,7 +12,7 @@ Module StartTests
                                      watcher.Stop()
                                      For row As Integer = 1 To 4
                                          If window.Controls("ComboBox" & row).Text <> "Type of shortcut" Then problems.Add("ComboBox" & row & " is not on its placeholder")
-                                         For Each name As String In {"PictureBox", "path", "BrowseBtn", "EnableBtn"}
+                                         For Each name As String In RowParts
                                              If window.Controls(name & row).Enabled Then problems.Add(name & row & " is enabled")
                                          Next
                                      Next
