@@ -19,12 +19,14 @@ Public Class Form1
     ''' </summary>
     Private Sub BrowseBtn1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseBtn1.Click
         If ComboBox1.SelectedIndex = 1 Then
-            FileDialog.ShowDialog()
-            path1.Text = FileDialog.FileName
+            If FileDialog.ShowDialog() = DialogResult.OK Then
+                path1.Text = FileDialog.FileName
+            End If
         End If
         If ComboBox1.SelectedIndex = 2 Then
-            FolderDialog.ShowDialog()
-            path1.Text = FolderDialog.SelectedPath
+            If FolderDialog.ShowDialog() = DialogResult.OK Then
+                path1.Text = FolderDialog.SelectedPath
+            End If
         End If
     End Sub
     ''' <summary>
@@ -32,32 +34,38 @@ Public Class Form1
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseBtn2.Click
         If ComboBox2.SelectedIndex = 1 Then
-            FileDialog.ShowDialog()
-            path2.Text = FileDialog.FileName
+            If FileDialog.ShowDialog() = DialogResult.OK Then
+                path2.Text = FileDialog.FileName
+            End If
         End If
         If ComboBox2.SelectedIndex = 2 Then
-            FolderDialog.ShowDialog()
-            path2.Text = FolderDialog.SelectedPath
+            If FolderDialog.ShowDialog() = DialogResult.OK Then
+                path2.Text = FolderDialog.SelectedPath
+            End If
         End If
     End Sub
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseBtn3.Click
         If ComboBox3.SelectedIndex = 1 Then
-            FileDialog.ShowDialog()
-            path3.Text = FileDialog.FileName
+            If FileDialog.ShowDialog() = DialogResult.OK Then
+                path3.Text = FileDialog.FileName
+            End If
         End If
         If ComboBox3.SelectedIndex = 2 Then
-            FolderDialog.ShowDialog()
-            path3.Text = FolderDialog.SelectedPath
+            If FolderDialog.ShowDialog() = DialogResult.OK Then
+                path3.Text = FolderDialog.SelectedPath
+            End If
         End If
     End Sub
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseBtn4.Click
         If ComboBox4.SelectedIndex = 1 Then
-            FileDialog.ShowDialog()
-            path4.Text = FileDialog.FileName
+            If FileDialog.ShowDialog() = DialogResult.OK Then
+                path4.Text = FileDialog.FileName
+            End If
         End If
         If ComboBox4.SelectedIndex = 2 Then
-            FolderDialog.ShowDialog()
-            path4.Text = FolderDialog.SelectedPath
+            If FolderDialog.ShowDialog() = DialogResult.OK Then
+                path4.Text = FolderDialog.SelectedPath
+            End If
         End If
     End Sub
 
@@ -67,39 +75,42 @@ Public Class Form1
     ''' </summary>
     Public Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         Try
-            PictureDialog.ShowDialog() 'Open the dialog...
-            ' If the dialog is cancelled, FileName still holds the previous choice or the initial
-            ' placeholder name. Loading that name either reloads the old icon or throws into the
-            ' message below.
-            PictureBox1.Image = Image.FromFile(PictureDialog.FileName) '...grab the image
-            PictureBox1.ImageLocation = PictureDialog.FileName
+            ' A cancelled dialog leaves the box as it was. The file is read into memory, so it is
+            ' not kept locked.
+            If PictureDialog.ShowDialog() = DialogResult.OK Then 'Open the dialog...
+                PictureBox1.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(PictureDialog.FileName))) '...grab the image
+                PictureBox1.ImageLocation = PictureDialog.FileName
+            End If
         Catch ex As Exception
             MessageBox.Show("No Icon or an invalid type was selected")
         End Try
     End Sub
     Public Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
         Try
-            PictureDialog.ShowDialog() 'Open the dialog...
-            PictureBox2.Image = Image.FromFile(PictureDialog.FileName) '...grab the image
-            PictureBox2.ImageLocation = PictureDialog.FileName
+            If PictureDialog.ShowDialog() = DialogResult.OK Then 'Open the dialog...
+                PictureBox2.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(PictureDialog.FileName))) '...grab the image
+                PictureBox2.ImageLocation = PictureDialog.FileName
+            End If
         Catch ex As Exception
             MessageBox.Show("No Icon or an invalid type was selected")
         End Try
     End Sub
     Public Sub PictureBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
         Try
-            PictureDialog.ShowDialog() 'Open the dialog...
-            PictureBox3.Image = Image.FromFile(PictureDialog.FileName) '...grab the image
-            PictureBox3.ImageLocation = PictureDialog.FileName
+            If PictureDialog.ShowDialog() = DialogResult.OK Then 'Open the dialog...
+                PictureBox3.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(PictureDialog.FileName))) '...grab the image
+                PictureBox3.ImageLocation = PictureDialog.FileName
+            End If
         Catch ex As Exception
             MessageBox.Show("No Icon or an invalid type was selected")
         End Try
     End Sub
     Public Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
         Try
-            PictureDialog.ShowDialog() 'Open the dialog...
-            PictureBox4.Image = Image.FromFile(PictureDialog.FileName) '...grab the image
-            PictureBox4.ImageLocation = PictureDialog.FileName
+            If PictureDialog.ShowDialog() = DialogResult.OK Then 'Open the dialog...
+                PictureBox4.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(PictureDialog.FileName))) '...grab the image
+                PictureBox4.ImageLocation = PictureDialog.FileName
+            End If
         Catch ex As Exception
             MessageBox.Show("No Icon or an invalid type was selected")
         End Try
@@ -127,9 +138,9 @@ Public Class Form1
             ' The export runs only when no resetMenu.reg exists yet. Later runs keep the first
             ' snapshot, which Button2 restores.
             If Not IO.File.Exists(szPath.ToString & "\resetMenu.reg") Then
-                ' Shell starts regedit and returns without waiting, so the message can appear
-                ' before the file is written.
-                Shell("regedit.exe /e " & szPath.ToString & "\resetMenu.reg HKEY_CLASSES_ROOT\Directory\Background\shell")
+                ' Shell waits for regedit, so the file is whole before the message and before
+                ' Button2 can read it.
+                Shell("regedit.exe /e " & szPath.ToString & "\resetMenu.reg HKEY_CLASSES_ROOT\Directory\Background\shell", AppWinStyle.MinimizedFocus, True)
                 MsgBox("A backup of your current registry have been created at the application path.")
             Else
 
@@ -304,8 +315,8 @@ Public Class Form1
         If content = "" Then
 
         Else
-            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content)
-            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content & "\command")
+            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content).Close()
+            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content & "\command").Close()
             If ComboBox1.SelectedIndex = 1 Then
                 ' The path is quoted so that spaces survive. Indexes 1 and 2 write the same
                 ' explorer.exe command.
@@ -345,8 +356,8 @@ Public Class Form1
         If content = "" Then
 
         Else
-            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content)
-            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content & "\command")
+            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content).Close()
+            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content & "\command").Close()
             If ComboBox2.SelectedIndex = 1 Then
                 My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", "explorer.exe """ & path2.Text & """")
             End If
@@ -377,8 +388,8 @@ Public Class Form1
         If content = "" Then
 
         Else
-            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content)
-            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content & "\command")
+            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content).Close()
+            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content & "\command").Close()
             If ComboBox3.SelectedIndex = 1 Then
                 My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", "explorer.exe """ & path3.Text & """")
             End If
@@ -409,8 +420,8 @@ Public Class Form1
         If content = "" Then
 
         Else
-            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content)
-            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content & "\command")
+            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content).Close()
+            My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content & "\command").Close()
             If ComboBox4.SelectedIndex = 1 Then
                 My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", "explorer.exe """ & path4.Text & """")
             End If
@@ -451,7 +462,9 @@ Public Class Form1
             GetShortPathName(myShortCut, szPath, szPath.Capacity)
             ' Importing a .reg file only adds or updates keys, so the whole shell key is deleted
             ' first. This removes every entry under it, including ones not made here, and the
-            ' import then restores just the startup snapshot.
+            ' import then restores just the startup snapshot. Without the snapshot nothing is
+            ' deleted and the error below is shown.
+            If Not IO.File.Exists(szPath.ToString & "\resetMenu.reg") Then Throw New IO.FileNotFoundException("resetMenu.reg")
             My.Computer.Registry.ClassesRoot.DeleteSubKeyTree("Directory\Background\shell")
             ' This needs the short path for the same reason as in Form1_Load, since the file path
             ' is not quoted.

@@ -9,7 +9,7 @@ Module RegeditTests
         IO.File.Delete(Snapshot)
         Dim window As SmartClick.Form1 = Open()
         Check(Said.Count = 1 AndAlso Said(0) = "A backup of your current registry have been created at the application path.", "start message: " & String.Join(" | ", Said))
-        Check(WaitFor(Function() ReadFile(Snapshot).Contains("@=""b.exe""")), "no snapshot written: " & ReadFile(Snapshot))
+        Check(ReadFile(Snapshot).Contains("@=""b.exe"""), "no whole snapshot once Form1 is loaded: " & ReadFile(Snapshot))
         Return window
     End Function
 
@@ -56,12 +56,19 @@ Module RegeditTests
         Check(Value("gamma\command") Is Nothing, "the later entry is still there")
     End Sub
 
-    Public Sub Reset_without_the_menu_key_shows_the_error()
+    Public Sub Reset_without_the_menu_key_or_the_snapshot_shows_the_error()
         Dim window As SmartClick.Form1 = Open()
         ClearMenu()
         Answer(AddressOf Ok)
         window.Button2.PerformClick()
         CheckAnswered()
         Check(Said(0) = "There was an error!, import the backup you took at the beginning.", "Reset said: " & Said(0))
+        AddEntry("alpha", "a.exe")
+        IO.File.Delete(Snapshot)
+        Answer(AddressOf Ok)
+        window.Button2.PerformClick()
+        CheckAnswered()
+        Check(Said(0) = "There was an error!, import the backup you took at the beginning.", "Reset without the snapshot said: " & Said(0))
+        Check("a.exe".Equals(Value("alpha\command")), "Reset without the snapshot deleted the menu")
     End Sub
 End Module
