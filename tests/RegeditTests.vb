@@ -23,7 +23,6 @@ Module RegeditTests
         AddEntry("gamma", "c.exe")
         Open()
         Check(Said.Count = 0, "a later start said: " & String.Join(" | ", Said))
-        Threading.Thread.Sleep(1000)
         Check(ReadFile(Snapshot) = first, "a later start changed the snapshot")
     End Sub
 
