@@ -32,7 +32,7 @@ Public Class Form1
     ''' <summary>
     ''' Same as BrowseBtn1_Click, for row 2.
     ''' </summary>
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseBtn2.Click
+    Private Sub BrowseBtn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseBtn2.Click
         If ComboBox2.SelectedIndex = 1 Then
             If FileDialog.ShowDialog() = DialogResult.OK Then
                 path2.Text = FileDialog.FileName
@@ -44,7 +44,7 @@ Public Class Form1
             End If
         End If
     End Sub
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseBtn3.Click
+    Private Sub BrowseBtn3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseBtn3.Click
         If ComboBox3.SelectedIndex = 1 Then
             If FileDialog.ShowDialog() = DialogResult.OK Then
                 path3.Text = FileDialog.FileName
@@ -56,7 +56,7 @@ Public Class Form1
             End If
         End If
     End Sub
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseBtn4.Click
+    Private Sub BrowseBtn4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseBtn4.Click
         If ComboBox4.SelectedIndex = 1 Then
             If FileDialog.ShowDialog() = DialogResult.OK Then
                 path4.Text = FileDialog.FileName
