@@ -126,15 +126,13 @@ Public Class Form1
         ComboBox3.SelectedIndex = 0
         ComboBox4.SelectedIndex = 0
         Try
-            Dim myShortCut As String = Application.StartupPath
-
             'if Window's installation path is like C:\Program Files\Window
             'then returns C:\PROGRA~1\WINDOW~1
             Dim szPath As New StringBuilder(256)
             ' The short path is needed because the regedit command line below is built without
             ' quotes. A folder such as C:\Program Files\... would otherwise be split into separate
             ' arguments.
-            GetShortPathName(myShortCut, szPath, szPath.Capacity)
+            GetShortPathName(Application.StartupPath, szPath, szPath.Capacity)
             ' The export runs only when no resetMenu.reg exists yet. Later runs keep the first
             ' snapshot, which Button2 restores.
             If Not IO.File.Exists(szPath.ToString & "\resetMenu.reg") Then
@@ -303,12 +301,11 @@ Public Class Form1
     ''' </summary>
     Public Sub EnableBtn1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableBtn1.Click
         Dim windrive As String = Environment.GetEnvironmentVariable("windir")
-        Dim myShortCut As String = Application.StartupPath
 
         'if Window's installation path is like C:\Program Files\Window
         'then returns C:\PROGRA~1\WINDOW~1
         Dim szPath As New StringBuilder(256)
-        GetShortPathName(myShortCut, szPath, szPath.Capacity)
+        GetShortPathName(Application.StartupPath, szPath, szPath.Capacity)
         Dim content As String
         content = InputBox("What text would you like to appear in the right click menu?", "One last thing.", "New Item")
         ' InputBox returns an empty string on Cancel, so no command key is written then.
@@ -345,12 +342,11 @@ Public Class Form1
     ''' </summary>
     Public Sub EnableBtn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableBtn2.Click
         Dim windrive As String = Environment.GetEnvironmentVariable("windir")
-        Dim myShortCut As String = Application.StartupPath
 
         'if Window's installation path is like C:\Program Files\Window
         'then returns C:\PROGRA~1\WINDOW~1
         Dim szPath As New StringBuilder(256)
-        GetShortPathName(myShortCut, szPath, szPath.Capacity)
+        GetShortPathName(Application.StartupPath, szPath, szPath.Capacity)
         Dim content As String
         content = InputBox("What text would you like to appear in the right click menu?", "One last thing.", "New Item")
         If content = "" Then
@@ -377,12 +373,11 @@ Public Class Form1
     End Sub
     Public Sub EnableBtn3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableBtn3.Click
         Dim windrive As String = Environment.GetEnvironmentVariable("windir")
-        Dim myShortCut As String = Application.StartupPath
 
         'if Window's installation path is like C:\Program Files\Window
         'then returns C:\PROGRA~1\WINDOW~1
         Dim szPath As New StringBuilder(256)
-        GetShortPathName(myShortCut, szPath, szPath.Capacity)
+        GetShortPathName(Application.StartupPath, szPath, szPath.Capacity)
         Dim content As String
         content = InputBox("What text would you like to appear in the right click menu?", "One last thing.", "New Item")
         If content = "" Then
@@ -409,12 +404,11 @@ Public Class Form1
     End Sub
     Public Sub EnableBtn4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableBtn4.Click
         Dim windrive As String = Environment.GetEnvironmentVariable("windir")
-        Dim myShortCut As String = Application.StartupPath
 
         'if Window's installation path is like C:\Program Files\Window
         'then returns C:\PROGRA~1\WINDOW~1
         Dim szPath As New StringBuilder(256)
-        GetShortPathName(myShortCut, szPath, szPath.Capacity)
+        GetShortPathName(Application.StartupPath, szPath, szPath.Capacity)
         Dim content As String
         content = InputBox("What text would you like to appear in the right click menu?", "One last thing.", "New Item")
         If content = "" Then
@@ -454,12 +448,10 @@ Public Class Form1
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Try
-            Dim myShortCut As String = Application.StartupPath
-
             'if Window's installation path is like C:\Program Files\Window
             'then returns C:\PROGRA~1\WINDOW~1
             Dim szPath As New StringBuilder(256)
-            GetShortPathName(myShortCut, szPath, szPath.Capacity)
+            GetShortPathName(Application.StartupPath, szPath, szPath.Capacity)
             ' Importing a .reg file only adds or updates keys, so the whole shell key is deleted
             ' first. This removes every entry under it, including ones not made here, and the
             ' import then restores just the startup snapshot. Without the snapshot nothing is
