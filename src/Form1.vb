@@ -140,8 +140,6 @@ Public Class Form1
                 ' Button2 can read it.
                 Shell("regedit.exe /e " & szPath.ToString & "\resetMenu.reg HKEY_CLASSES_ROOT\Directory\Background\shell", AppWinStyle.MinimizedFocus, True)
                 MsgBox("A backup of your current registry have been created at the application path.")
-            Else
-
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -309,9 +307,7 @@ Public Class Form1
         Dim content As String
         content = InputBox("What text would you like to appear in the right click menu?", "One last thing.", "New Item")
         ' InputBox returns an empty string on Cancel, so no command key is written then.
-        If content = "" Then
-
-        Else
+        If content <> "" Then
             My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content).Close()
             My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content & "\command").Close()
             If ComboBox1.SelectedIndex = 1 Then
@@ -349,9 +345,7 @@ Public Class Form1
         GetShortPathName(Application.StartupPath, szPath, szPath.Capacity)
         Dim content As String
         content = InputBox("What text would you like to appear in the right click menu?", "One last thing.", "New Item")
-        If content = "" Then
-
-        Else
+        If content <> "" Then
             My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content).Close()
             My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content & "\command").Close()
             If ComboBox2.SelectedIndex = 1 Then
@@ -380,9 +374,7 @@ Public Class Form1
         GetShortPathName(Application.StartupPath, szPath, szPath.Capacity)
         Dim content As String
         content = InputBox("What text would you like to appear in the right click menu?", "One last thing.", "New Item")
-        If content = "" Then
-
-        Else
+        If content <> "" Then
             My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content).Close()
             My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content & "\command").Close()
             If ComboBox3.SelectedIndex = 1 Then
@@ -411,9 +403,7 @@ Public Class Form1
         GetShortPathName(Application.StartupPath, szPath, szPath.Capacity)
         Dim content As String
         content = InputBox("What text would you like to appear in the right click menu?", "One last thing.", "New Item")
-        If content = "" Then
-
-        Else
+        If content <> "" Then
             My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content).Close()
             My.Computer.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\" & content & "\command").Close()
             If ComboBox4.SelectedIndex = 1 Then
