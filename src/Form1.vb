@@ -298,7 +298,7 @@ Public Class Form1
     ''' command line that the menu entry runs.
     ''' </summary>
     Public Sub EnableBtn1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableBtn1.Click
-        Dim windrive As String = Environment.GetEnvironmentVariable("windir")
+        Dim windir As String = Environment.GetEnvironmentVariable("windir")
 
         'if Window's installation path is like C:\Program Files\Window
         'then returns C:\PROGRA~1\WINDOW~1
@@ -321,10 +321,10 @@ Public Class Form1
             If ComboBox1.SelectedIndex = 3 Then
                 ' windir is the Windows folder, for example C:\Windows. The script path uses the
                 ' short form because it is not quoted.
-                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windrive & "\system32\wscript.exe " & szPath.ToString & "\makedirscript.vbs")
+                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windir & "\system32\wscript.exe " & szPath.ToString & "\makedirscript.vbs")
             End If
             If ComboBox1.SelectedIndex = 4 Then
-                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windrive & "\system32\cmd.exe cd %cd%")
+                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windir & "\system32\cmd.exe cd %cd%")
             End If
             ' The Icon value is the .ico file path remembered in ImageLocation. It is written only
             ' when an image was loaded into the box.
@@ -337,7 +337,7 @@ Public Class Form1
     ''' Same as EnableBtn1_Click, for row 2.
     ''' </summary>
     Public Sub EnableBtn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableBtn2.Click
-        Dim windrive As String = Environment.GetEnvironmentVariable("windir")
+        Dim windir As String = Environment.GetEnvironmentVariable("windir")
 
         'if Window's installation path is like C:\Program Files\Window
         'then returns C:\PROGRA~1\WINDOW~1
@@ -355,10 +355,10 @@ Public Class Form1
                 My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", "explorer.exe """ & path2.Text & """")
             End If
             If ComboBox2.SelectedIndex = 3 Then
-                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windrive & "\system32\wscript.exe " & szPath.ToString & "\makedirscript.vbs")
+                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windir & "\system32\wscript.exe " & szPath.ToString & "\makedirscript.vbs")
             End If
             If ComboBox2.SelectedIndex = 4 Then
-                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windrive & "\system32\cmd.exe cd %cd%")
+                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windir & "\system32\cmd.exe cd %cd%")
             End If
             If Not PictureBox2.Image Is Nothing Then
                 My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content, "Icon", PictureBox2.ImageLocation)
@@ -366,7 +366,7 @@ Public Class Form1
         End If
     End Sub
     Public Sub EnableBtn3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableBtn3.Click
-        Dim windrive As String = Environment.GetEnvironmentVariable("windir")
+        Dim windir As String = Environment.GetEnvironmentVariable("windir")
 
         'if Window's installation path is like C:\Program Files\Window
         'then returns C:\PROGRA~1\WINDOW~1
@@ -384,10 +384,10 @@ Public Class Form1
                 My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", "explorer.exe """ & path3.Text & """")
             End If
             If ComboBox3.SelectedIndex = 3 Then
-                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windrive & "\system32\wscript.exe " & szPath.ToString & "\makedirscript.vbs")
+                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windir & "\system32\wscript.exe " & szPath.ToString & "\makedirscript.vbs")
             End If
             If ComboBox3.SelectedIndex = 4 Then
-                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windrive & "\system32\cmd.exe cd %cd%")
+                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windir & "\system32\cmd.exe cd %cd%")
             End If
             If Not PictureBox3.Image Is Nothing Then
                 My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content, "Icon", PictureBox3.ImageLocation)
@@ -395,7 +395,7 @@ Public Class Form1
         End If
     End Sub
     Public Sub EnableBtn4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableBtn4.Click
-        Dim windrive As String = Environment.GetEnvironmentVariable("windir")
+        Dim windir As String = Environment.GetEnvironmentVariable("windir")
 
         'if Window's installation path is like C:\Program Files\Window
         'then returns C:\PROGRA~1\WINDOW~1
@@ -413,10 +413,10 @@ Public Class Form1
                 My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", "explorer.exe """ & path4.Text & """")
             End If
             If ComboBox4.SelectedIndex = 3 Then
-                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windrive & "\system32\wscript.exe " & szPath.ToString & "\makedirscript.vbs")
+                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windir & "\system32\wscript.exe " & szPath.ToString & "\makedirscript.vbs")
             End If
             If ComboBox4.SelectedIndex = 4 Then
-                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windrive & "\system32\cmd.exe cd %cd%")
+                My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content & "\command", "", windir & "\system32\cmd.exe cd %cd%")
             End If
             If Not PictureBox4.Image Is Nothing Then
                 My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\Directory\Background\shell\" & content, "Icon", PictureBox4.ImageLocation)
