@@ -123,7 +123,7 @@ Module Harness
     End Function
 
     Sub ClearMenu()
-        If Registry.ClassesRoot.OpenSubKey(MenuKey) IsNot Nothing Then Registry.ClassesRoot.DeleteSubKeyTree(MenuKey)
+        Registry.ClassesRoot.DeleteSubKeyTree(MenuKey, False)
     End Sub
 
     ''' <summary>Adds a menu entry and writes it to disk at once, for regedit's process to see.</summary>

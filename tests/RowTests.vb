@@ -55,7 +55,7 @@ Module RowTests
         Answer(AddressOf Cancel)
         window.EnableBtn2.PerformClick()
         CheckAnswered()
-        Dim menu As Microsoft.Win32.RegistryKey = Registry.ClassesRoot.OpenSubKey(MenuKey)
+        Dim menu As RegistryKey = Registry.ClassesRoot.OpenSubKey(MenuKey)
         Check(menu Is Nothing OrElse (menu.SubKeyCount = 0 AndAlso menu.ValueCount = 0), "a cancelled Enable wrote to the menu key")
     End Sub
 
